@@ -24,6 +24,14 @@ Public Class main
 
         End Try
     End Sub
+    ''' <summary>
+    ''' Writes the program's embedded resource resourceName to the file fileName.
+    ''' </summary>
+    Sub SaveToDisk(ByVal resourceName As String, ByVal fileName As String)
+        Using input As Stream = GetType(main).Assembly.GetManifestResourceStream(resourceName), output As Stream = File.Create(fileName)
+            input.CopyTo(output)
+        End Using
+    End Sub
     Public Sub ListResPnts()
         Try
             Dim description As String
@@ -147,7 +155,7 @@ Public Class main
             Return Value * Restoring(Math.Ceiling(Value - 1))
         End If
     End Function
-    Public Sub timrres_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub timrres_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timrres.Tick
         Dim objSRClass As Object = GetObject("winmgmts:\\.\root\default:Systemrestore")
         Try
             If objSRClass IsNot Nothing Then

@@ -1,0 +1,73 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+
+''' <summary>
+''' Drives the program as it joins itself: through the default instances of My.Forms that its
+''' own start uses, with the stand-ins' state reset from the seed for each test.
+''' </summary>
+Module Host
+    ReadOnly Property Forms As System_Restore_Manager.My.MyProject.MyForms
+        Get
+            Return System_Restore_Manager.My.MyProject.Forms
+        End Get
+    End Property
+
+    ReadOnly Property State As String
+        Get
+            Return Environment.GetEnvironmentVariable("SRM_STATE")
+        End Get
+    End Property
+
+    ''' <summary>Closes every form the last test left open and lays the seed state anew.</summary>
+    Sub Reset()
+        For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
+            form.Dispose()
+        Next
+        ' Takes up the quit message that Close's Application.Exit leaves for the next loop.
+        Application.DoEvents()
+        Directory.Delete(Path.Combine(State, "restorepoints"), True)
+        For Each name As String In {"restore", "shutdown"}
+            File.Delete(Path.Combine(State, name))
+        Next
+        For Each file As String In Directory.GetFiles(Environment.GetEnvironmentVariable("SRM_SEED"), "*", SearchOption.AllDirectories)
+            Dim target As String = Path.Combine(State, file.Substring(Environment.GetEnvironmentVariable("SRM_SEED").Length + 1))
+            Directory.CreateDirectory(Path.GetDirectoryName(target))
+            System.IO.File.Copy(file, target, True)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs action while a timer answers each modal message box with the next of answers (OK once
+    ''' they run out); returns the texts of the boxes it answered.
+    ''' </summary>
+    Function Answering(ByVal action As Action, ByVal ParamArray answers() As DialogResult) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If form.Modal Then
+                                           texts.Add(CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)))
+                                           form.DialogResult = If(texts.Count <= answers.Length, answers(texts.Count - 1), DialogResult.OK)
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>Pumps messages until done is true, for at most the given seconds.</summary>
+    Sub PumpUntil(ByVal done As Func(Of Boolean), ByVal seconds As Integer)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
+        While Not done() AndAlso DateTime.Now < deadline
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+End Module
