@@ -11,8 +11,9 @@ gcc -shared -fPIC -o stubs/bin/libSrclient.so stubs/srclient.c
 
 # The Windows host's environment, shared by the start and the tests.
 export SRM_SEED="$root/stubs/seed"
-# The tests lay a fresh copy of the seed; the start keeps its state in .state between runs.
-[ "$1" = test ] && export SRM_STATE="$(mktemp -d)/state" || export SRM_STATE="$root/.state"
+# The tests start from a fresh copy of the seed; the start keeps its state in .state between runs.
+export SRM_STATE="$root/.state"
+[ "$1" = test ] && SRM_STATE="$root/.state-test" && rm -rf "$SRM_STATE"
 [ -d "$SRM_STATE" ] || cp -r "$SRM_SEED" "$SRM_STATE"
 export MONO_REGISTRY_PATH="$SRM_STATE/registry"
 export PATH="$root/stubs/bin:$PATH"

@@ -29,12 +29,12 @@ Partial Class about
         Me.txtabout.ReadOnly = True
         Me.txtabout.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtabout.Size = New System.Drawing.Size(370, 200)
-        Me.txtabout.TabIndex = 0
+        Me.txtabout.TabIndex = 1
         Me.btnclose.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnclose.Location = New System.Drawing.Point(290, 220)
         Me.btnclose.Name = "btnclose"
         Me.btnclose.Size = New System.Drawing.Size(92, 30)
-        Me.btnclose.TabIndex = 1
+        Me.btnclose.TabIndex = 0
         Me.btnclose.Text = "Close"
         Me.btnclose.UseVisualStyleBackColor = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)

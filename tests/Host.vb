@@ -38,16 +38,21 @@ Module Host
         Next
     End Sub
 
+    ''' <summary>The texts of the message boxes that Answering has answered so far.</summary>
+    Public AnsweredTexts As List(Of String)
+
     ''' <summary>
     ''' Runs action while a timer answers each modal message box with the next of answers (OK once
     ''' they run out); returns the texts of the boxes it answered.
     ''' </summary>
     Function Answering(ByVal action As Action, ByVal ParamArray answers() As DialogResult) As List(Of String)
         Dim texts As New List(Of String)
+        AnsweredTexts = texts
+        Dim answered As New HashSet(Of Form)
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If form.Modal Then
+                                       If form.Modal AndAlso answered.Add(form) Then
                                            texts.Add(CStr(form.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)))
                                            form.DialogResult = If(texts.Count <= answers.Length, answers(texts.Count - 1), DialogResult.OK)
                                        End If
