@@ -20,7 +20,10 @@ Module Host
         End Get
     End Property
 
-    ''' <summary>Closes every form the last test left open and lays the seed state anew.</summary>
+    ''' <summary>
+    ''' Closes every form the last test left open and lays the seed's files anew. Mono keeps the
+    ''' registry it has read in memory, so a test sets the values it starts from itself.
+    ''' </summary>
     Sub Reset()
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
             form.Dispose()
@@ -31,8 +34,9 @@ Module Host
         For Each name As String In {"restore", "shutdown"}
             File.Delete(Path.Combine(State, name))
         Next
-        For Each file As String In Directory.GetFiles(Environment.GetEnvironmentVariable("SRM_SEED"), "*", SearchOption.AllDirectories)
-            Dim target As String = Path.Combine(State, file.Substring(Environment.GetEnvironmentVariable("SRM_SEED").Length + 1))
+        Dim seed As String = Environment.GetEnvironmentVariable("SRM_SEED")
+        For Each file As String In Directory.GetFiles(seed, "*", SearchOption.AllDirectories)
+            Dim target As String = Path.Combine(State, file.Substring(seed.Length + 1))
             Directory.CreateDirectory(Path.GetDirectoryName(target))
             System.IO.File.Copy(file, target, True)
         Next
