@@ -32,9 +32,15 @@ Public Class SystemRestore
     Public RestorePointType As Integer
     Public Description As String
 
+    Private Shared ReadOnly Property State() As String
+        Get
+            Return Environment.GetEnvironmentVariable("SRM_STATE")
+        End Get
+    End Property
+
     Private Shared ReadOnly Property Folder() As String
         Get
-            Return Path.Combine(Environment.GetEnvironmentVariable("SRM_STATE"), "restorepoints")
+            Return Path.Combine(State, "restorepoints")
         End Get
     End Property
 
@@ -80,7 +86,7 @@ Public Class SystemRestore
     ''' </summary>
     Public Function Restore(ByVal sequenceNumber As Integer) As Integer
         If Not Sequences().Contains(sequenceNumber) Then Return ERROR_INVALID_DATA
-        File.WriteAllText(Path.Combine(Environment.GetEnvironmentVariable("SRM_STATE"), "restore"), sequenceNumber.ToString())
+        File.WriteAllText(Path.Combine(State, "restore"), sequenceNumber.ToString())
         Return 0
     End Function
 End Class

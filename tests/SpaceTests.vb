@@ -11,6 +11,10 @@ Public Class SpaceTests
         Return File.ReadAllText(Path.Combine(State, "shadowstorage")).Split(" "c)(2)
     End Function
 
+    Private Shared Sub Register(ByVal name As String, ByVal value As Integer)
+        Registry.LocalMachine.OpenSubKey(SystemRestoreKey, True).SetValue(name, value)
+    End Sub
+
     Private Shared Function Registered(ByVal name As String) As Object
         Return Registry.LocalMachine.OpenSubKey(SystemRestoreKey).GetValue(name)
     End Function
@@ -45,7 +49,7 @@ Public Class SpaceTests
     <Fact>
     Public Sub LoweringTheMaximumResizesFromAnotherThread()
         Reset()
-        Registry.LocalMachine.OpenSubKey(SystemRestoreKey, True).SetValue("RPGlobalInterval", 0)
+        Register("RPGlobalInterval", 0)
         Forms.main.Show()
         Forms.main.txtmax.Text = "5,5"
         Dim texts As List(Of String) = Answering(Sub()
@@ -61,8 +65,8 @@ Public Class SpaceTests
     <Fact>
     Public Sub SystemDefaultsSetTheFivePercentMaximumAndWindowsIntervals()
         Reset()
-        Registry.LocalMachine.OpenSubKey(SystemRestoreKey, True).SetValue("RPGlobalInterval", 0)
-        Registry.LocalMachine.OpenSubKey(SystemRestoreKey, True).SetValue("RPLifeInterval", 0)
+        Register("RPGlobalInterval", 0)
+        Register("RPLifeInterval", 0)
         Forms.main.Show()
         Dim texts As List(Of String) = Answering(Sub() Forms.main.btndefault.PerformClick())
         Assert.Equal("Successfully changed the amount of Disk Space to use for System Restore.", texts.Last())
@@ -74,7 +78,7 @@ Public Class SpaceTests
     <Fact>
     Public Sub AnUnchangedMaximumChangesNothing()
         Reset()
-        Registry.LocalMachine.OpenSubKey(SystemRestoreKey, True).SetValue("RPGlobalInterval", 0)
+        Register("RPGlobalInterval", 0)
         Forms.main.Show()
         Forms.main.txtday.Text = "3"
         Dim texts As List(Of String) = Answering(Sub() Forms.main.btnchange.PerformClick())
