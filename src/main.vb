@@ -15,7 +15,7 @@ Public Class main
             MsgBox("Error loading initial settings")
         End Try
         Try
-            Dim checker = New FileInfo("\About.txt")
+            Dim checker = New FileInfo(Application.StartupPath & "\About.txt")
             If checker.Exists Then
             Else
                 SaveToDisk("About.txt", Application.StartupPath & "\About.txt")
@@ -44,16 +44,16 @@ Public Class main
                 listrespoints.Items.Add(restorepoint.sequencenumber)
                 Dim ctime As String = restorepoint.creationtime
                 ' creationtime is a WMI datetime string: 14 date digits, a dot, six fraction
-                ' digits, a sign, then three offset digits. Index 22 is where those three digits
-                ' start, so the sign stays in the first 22 characters and only the digits are
-                ' parsed here.
+                ' digits, a sign, then three digits of offset in minutes. Index 22 is where those
+                ' three digits start, so the sign stays in the first 22 characters and only the
+                ' digits are parsed here.
                 Dim utc_Offset_Minutes As Integer = Math.Abs(Integer.Parse(ctime.Substring(22, 3)))
-                Dim strUTCOffsetMinutes = utc_Offset_Minutes.ToString("D2")
-                ' For an offset of "+060", the kept part ends in "+" and the digits give 60,
-                ' formatted as "60", so the parsed string ends in "+60".
+                Dim strUTCOffsetMinutes = TimeSpan.FromMinutes(utc_Offset_Minutes).ToString("hh\:mm")
+                ' For an offset of "+060", the kept part ends in "+" and the digits give 60
+                ' minutes, formatted as "01:00", so the parsed string ends in "+01:00".
                 Dim formattedCreationTime = ctime.Substring(0, 22) & strUTCOffsetMinutes
                 Dim createdDate As DateTime = _
-                    DateTime.ParseExact(formattedCreationTime, "yyyyMMddHHmmss.ffffffzz", CultureInfo.InvariantCulture)
+                    DateTime.ParseExact(formattedCreationTime, "yyyyMMddHHmmss.ffffffzzz", CultureInfo.InvariantCulture)
                 listrespoints.Items(listrespoints.Items.Count() - 1).SubItems.Add(createdDate)
                 listrespoints.Items(listrespoints.Items.Count() - 1).SubItems.Add(restorepoint.Description)
                 ' Types not listed here add no type subitem, so that column stays blank.
@@ -157,6 +157,7 @@ Public Class main
     End Function
     Public Sub timrres_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timrres.Tick
         Dim objSRClass As Object = GetObject("winmgmts:\\.\root\default:Systemrestore")
+        Dim created As Boolean = False
         Try
             If objSRClass IsNot Nothing Then
                 Me.Text = "Generating Restore Point, Please Wait."
@@ -178,6 +179,7 @@ Public Class main
                 Restoring(30)
                 progress.Value = 100
                 Me.Text = "Restore Point generated at " & Now.ToShortTimeString()
+                created = True
                 btnclose.Enabled = True
                 Me.Cursor = Cursors.Default
                 timrres.Enabled = False
@@ -205,7 +207,7 @@ Public Class main
         listrespoints.Items.Clear()
         Threading.Thread.Sleep(6000)
         ListResPnts()
-        MsgBox("Successfully created the Restore Point.")
+        If created Then MsgBox("Successfully created the Restore Point.")
         listrespoints.Visible = True
     End Sub
     Private Sub btnchange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnchange.Click
@@ -215,11 +217,11 @@ Public Class main
         Dim registeredinterv As Integer = 0
         Try
             ' Interval in seconds: 1 day, 2 hours, 0 minutes, 30 seconds gives 86400 + 7200 + 0 +
-            ' 30 = 93630. If any field fails to convert, registeredinterv stays 0 and the write
-            ' below still runs with 0.
+            ' 30 = 93630. If any field fails to convert, nothing is written.
             registeredinterv = (Convert.ToInt32(txtday.Text) * 86400) + (Convert.ToInt32(txthour.Text) * 3600) + (Convert.ToInt32(txtminute.Text) * 60) + Convert.ToInt32(txtsecond.Text)
         Catch ex As Exception
             MessageBox.Show("System Restore Interval could not be changed, check your time settings and try again")
+            Exit Sub
         End Try
         Try
             ' Writing under HKLM needs a writable key. OpenSubKey returns Nothing when the key is
@@ -232,10 +234,13 @@ Public Class main
     Sub changetimetolive()
         Dim registeredinterv As Integer = 0
         Try
-            ' Lifetime is days times 86400, so the default 90 becomes 7776000 seconds.
+            ' Lifetime is days times 86400, so the default 90 becomes 7776000 seconds. If the
+            ' field fails to convert, nothing is written; the size applied is still recorded.
             registeredinterv = (Convert.ToInt32(txtday2.Text) * 86400)
         Catch ex As Exception
             MessageBox.Show("System Restore Interval could not be changed, check your time settings and try again")
+            txthiddenspace.Text = txtmax.Text
+            Exit Sub
         End Try
         Try
             Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\SystemRestore", True).SetValue("RPLifeInterval", registeredinterv, RegistryValueKind.DWord)
@@ -248,12 +253,12 @@ Public Class main
     ''' <summary>
     ''' Compares the requested maximum with the last applied one. When they are equal, neither
     ''' branch runs, so interval and lifetime edits are not saved either. Text that does not convert
-    ''' to Integer goes to the Catch.
+    ''' to Double goes to the Catch.
     ''' </summary>
     Sub checkfirst()
         Try
-            Dim newnum As Integer = 0
-            Dim oldnum As Integer = 0
+            Dim newnum As Double = 0
+            Dim oldnum As Double = 0
             newnum = txtmax.Text
             oldnum = txthiddenspace.Text
             If newnum < oldnum Then
@@ -284,6 +289,7 @@ Public Class main
         End Try
     End Sub
     Private Sub GETCMD()
+        Dim changed As Boolean = False
         Try
             Dim objProcess As New Process()
             Dim objStreamReader As StreamReader
@@ -305,6 +311,7 @@ Public Class main
             ' "vssadmin Resize ShadowStorage /For=C: /On=C: /MaxSize=10GB".
             If Regex.IsMatch(txtmaindrive.Text, "^[A-Za-z]$") AndAlso Regex.IsMatch(txtmax.Text, "^[0-9]+([.,][0-9]+)?$") Then
                 objStreamWriter.WriteLine("vssadmin Resize ShadowStorage /For=" & txtmaindrive.Text & ": /On=" & txtmaindrive.Text & ": /MaxSize=" & txtmax.Text & "GB")
+                changed = True
             Else
                 MsgBox("Invalid drive or size for System Restore.")
             End If
@@ -315,7 +322,7 @@ Public Class main
             MsgBox("Error retrieving System Restore Disk Information.")
         End Try
         Threading.Thread.Sleep(1000)
-        MsgBox("Successfully changed the amount of Disk Space to use for System Restore.")
+        If changed Then MsgBox("Successfully changed the amount of Disk Space to use for System Restore.")
     End Sub
     Private Sub btnabout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnabout.Click
         about.Show()
@@ -346,16 +353,21 @@ Public Class main
             If MessageBox.Show("Are you sure you want to Restore your System to the selected time?", "Save", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 Dim i As Integer
                 ' lblrespoints holds the sequence number set on selection. Until a row is chosen
-                ' it keeps its designer text, CInt fails, and the empty Catch ends the handler
+                ' it keeps its designer text, CInt fails, and the Catch ends the handler
                 ' without restoring.
                 i = CInt(lblrespoints.Text)
                 setoption = GetObject("winmgmts:\\.\root\Default:SystemRestore")
                 ret = setoption.Restore(i)
                 ' Restore only schedules the rollback; it takes effect on the restart, which
-                ' starts with zero delay.
-                Process.Start("shutdown", "-r -t 00")
+                ' starts with zero delay. Any result but 0 means nothing was scheduled.
+                If ret = 0 Then
+                    Process.Start("shutdown", "-r -t 00")
+                Else
+                    MsgBox("The System could not be restored to the selected Restore Point.")
+                End If
             End If
         Catch ex As Exception
+            MsgBox("The System could not be restored to the selected Restore Point.")
         End Try
     End Sub
     Private Sub txtday_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtday.TextChanged
@@ -475,9 +487,12 @@ Public Class main
             proc.StartInfo.Arguments = "/k vssadmin list shadowstorage"
             proc.StartInfo.UseShellExecute = False
             proc.StartInfo.RedirectStandardOutput = True
+            proc.StartInfo.RedirectStandardInput = True
             proc.StartInfo.CreateNoWindow = True
             proc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             proc.Start()
+            ' /k keeps cmd reading input after vssadmin; closing its input ends it there.
+            proc.StandardInput.Close()
             output = proc.StandardOutput.ReadToEnd
             proc.WaitForExit()
             Me.txtinformation.Text = output

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports System.Threading
 Imports System.Windows.Forms
 
@@ -79,4 +80,43 @@ Module Host
             Thread.Sleep(20)
         End While
     End Sub
+
+    <DllImport("libc")> Private Function pipe2(ByVal fds() As Integer, ByVal flags As Integer) As Integer
+    End Function
+    <DllImport("libc")> Private Function dup(ByVal fd As Integer) As Integer
+    End Function
+    <DllImport("libc")> Private Function dup2(ByVal fd As Integer, ByVal fd2 As Integer) As Integer
+    End Function
+    <DllImport("libc")> Private Function close(ByVal fd As Integer) As Integer
+    End Function
+
+    ''' <summary>
+    ''' Runs action while standard input, which the programs it starts inherit, is a pipe that stays
+    ''' open, as a console's input does, for at most the given seconds; returns whether action
+    ''' ended before the pipe was closed.
+    ''' </summary>
+    Function EndsWithInputOpen(ByVal action As Action, ByVal seconds As Integer) As Boolean
+        Const O_CLOEXEC As Integer = &H80000
+        Dim fds(1) As Integer
+        pipe2(fds, O_CLOEXEC)
+        Dim saved As Integer = dup(0)
+        dup2(fds(0), 0)
+        close(fds(0))
+        Dim ended As New ManualResetEvent(False)
+        Dim closer As New Thread(Sub()
+                                     ended.WaitOne(seconds * 1000)
+                                     close(fds(1))
+                                 End Sub)
+        closer.Start()
+        Dim watch As Stopwatch = Stopwatch.StartNew()
+        Try
+            action()
+        Finally
+            ended.Set()
+            closer.Join()
+            dup2(saved, 0)
+            close(saved)
+        End Try
+        Return watch.Elapsed.TotalSeconds < seconds
+    End Function
 End Module

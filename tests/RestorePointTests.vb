@@ -6,7 +6,9 @@ Public Class RestorePointTests
     <Fact>
     Public Sub ListShowsTheSeededPointsWithTheirTypeNames()
         Reset()
-        Forms.main.Show()
+        ' Point 7 as a host one hour east of UTC gives it: the same time, with its offset.
+        File.WriteAllLines(Path.Combine(State, "restorepoints", "7"), {"20261120093015.123456+060", "12", "Settings changed"})
+        Assert.Empty(Answering(Sub() Forms.main.Show()))
         Dim items As ListView.ListViewItemCollection = Forms.main.listrespoints.Items
         Assert.Equal({"7", "8", "9"}, items.Cast(Of ListViewItem).Select(Function(item) item.Text))
         Assert.Equal(New DateTime(2026, 11, 20, 8, 30, 15, DateTimeKind.Utc).ToLocalTime().ToString(), items(0).SubItems(1).Text)
@@ -52,14 +54,16 @@ Public Class RestorePointTests
         Forms.main.btnmkpoints.PerformClick()
         Dim folder As String = State
         Environment.SetEnvironmentVariable("SRM_STATE", Nothing)
+        Dim texts As List(Of String)
         Try
-            Answering(Sub()
-                          Forms.nameit.btnok.PerformClick()
-                          PumpUntil(Function() Not Forms.main.timrres.Enabled, 60)
-                      End Sub)
+            texts = Answering(Sub()
+                                  Forms.nameit.btnok.PerformClick()
+                                  PumpUntil(Function() Not Forms.main.timrres.Enabled, 60)
+                              End Sub)
         Finally
             Environment.SetEnvironmentVariable("SRM_STATE", folder)
         End Try
+        Assert.DoesNotContain("Successfully created the Restore Point.", texts)
         Assert.True(Forms.message.Visible)
         Assert.Equal("The Restore Point could not be created.", Forms.message.lblmessage.Text)
         Forms.message.btnclose.PerformClick()
@@ -83,13 +87,19 @@ Public Class RestorePointTests
         Reset()
         Forms.main.Show()
         Dim restore As String = Path.Combine(State, "restore")
+        Dim shutdown As String = Path.Combine(State, "shutdown")
+        Dim question As String = "Are you sure you want to Restore your System to the selected time?"
         Answering(Sub() Forms.main.btnrespoints.PerformClick(), DialogResult.Yes)
         Assert.False(File.Exists(restore))
+        ' Point 9 is gone by the time it is restored, so Restore fails and nothing restarts.
         Forms.main.listrespoints.Items(2).Selected = True
+        File.Delete(Path.Combine(State, "restorepoints", "9"))
         Dim texts As List(Of String) = Answering(Sub() Forms.main.btnrespoints.PerformClick(), DialogResult.Yes)
-        Assert.Equal({"Are you sure you want to Restore your System to the selected time?"}, texts)
-        Assert.Equal("9", File.ReadAllText(restore))
-        Dim shutdown As String = Path.Combine(State, "shutdown")
+        Assert.Equal({question, "The System could not be restored to the selected Restore Point."}, texts)
+        Forms.main.listrespoints.Items(1).Selected = True
+        texts = Answering(Sub() Forms.main.btnrespoints.PerformClick(), DialogResult.Yes)
+        Assert.Equal({question}, texts)
+        Assert.Equal("8", File.ReadAllText(restore))
         PumpUntil(Function() File.Exists(shutdown), 10)
         Assert.Equal("-r -t 00", File.ReadAllText(shutdown).Trim())
     End Sub

@@ -22,7 +22,7 @@ Public Class SpaceTests
     <Fact>
     Public Sub LoadFillsAllocatedUsedAndMaximumFromTheSeed()
         Reset()
-        Forms.main.Show()
+        Assert.True(EndsWithInputOpen(Sub() Forms.main.Show(), 10))
         Assert.Equal({"2,5", "1,25", "11,85", "11,85", "C"}, {Forms.main.txtallocated.Text, Forms.main.txtused.Text,
             Forms.main.txtmax.Text, Forms.main.txthiddenspace.Text, Forms.main.txtmaindrive.Text})
     End Sub
@@ -44,6 +44,13 @@ Public Class SpaceTests
         Assert.Equal(93630, Registered("RPGlobalInterval"))
         Assert.Equal(30 * 86400, Registered("RPLifeInterval"))
         Assert.Equal("20", Forms.main.txthiddenspace.Text)
+        ' Empty interval and lifetime fields keep the values registered before.
+        Forms.main.txtmax.Text = "25"
+        Forms.main.txtday.Text = ""
+        Forms.main.txtday2.Text = ""
+        Answering(Sub() Forms.main.btnchange.PerformClick())
+        Assert.Equal(93630, Registered("RPGlobalInterval"))
+        Assert.Equal(30 * 86400, Registered("RPLifeInterval"))
     End Sub
 
     <Fact>
@@ -51,14 +58,14 @@ Public Class SpaceTests
         Reset()
         Register("RPGlobalInterval", 0)
         Forms.main.Show()
-        Forms.main.txtmax.Text = "5,5"
+        Forms.main.txtmax.Text = "11,5"
         Dim texts As List(Of String) = Answering(Sub()
                                                      Forms.main.btnchange.PerformClick()
                                                      PumpUntil(Function() AnsweredTexts.Count = 2, 10)
                                                  End Sub)
         Assert.Equal({"Are you sure you wish to lower the space used by System Restore? If you choose a value lower than the space already used these Restore Points will be deleted.",
                       "Successfully changed the amount of Disk Space to use for System Restore."}, texts)
-        Assert.Equal("5.5", Maximum())
+        Assert.Equal("11.5", Maximum())
         Assert.Equal(86400, Registered("RPGlobalInterval"))
     End Sub
 
