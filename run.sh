@@ -31,9 +31,9 @@ fi
 case "$1" in
 test)
     mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
-        tests/bin/Debug/net48/Tests.dll -parallel none -noappdomain "${@:2}" </dev/null ;;
+        tests/bin/Debug/net48/Tests.dll -parallel none -noappdomain "${@:2}" ;;
 start)
-    mono src/bin/Debug/net48/SystemRestoreManager.exe </dev/null ;;
+    mono src/bin/Debug/net48/SystemRestoreManager.exe ;;
 *)
     echo "usage: ./run.sh test|start" >&2; exit 2 ;;
 esac
