@@ -262,8 +262,7 @@ Public Class main
             newnum = txtmax.Text
             oldnum = txthiddenspace.Text
             If newnum < oldnum Then
-                ' 1 + 32 means OK/Cancel buttons with a question icon.
-                Dim result As Object = MsgBox("Are you sure you wish to lower the space used by System Restore? If you choose a value lower than the space already used these Restore Points will be deleted.", 1 + 32)
+                Dim result As Object = MsgBox("Are you sure you wish to lower the space used by System Restore? If you choose a value lower than the space already used these Restore Points will be deleted.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question)
                 If result = vbOK Then
                     ' When lowering, vssadmin runs on a separate thread, so the registry writes
                     ' below do not wait for it.
@@ -275,7 +274,7 @@ Public Class main
                     Exit Sub
                 End If
             ElseIf newnum > oldnum Then
-                Dim result As Object = MsgBox("Are you sure you want to Increase the Size for System restore Points?", 1 + 32)
+                Dim result As Object = MsgBox("Are you sure you want to Increase the Size for System restore Points?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question)
                 If result = vbOK Then
                     GETCMD()
                     changeintervals()
@@ -457,7 +456,7 @@ Public Class main
     End Sub
     Sub defaultsettings()
         Try
-            Dim result As Object = MsgBox("Are you sure you want to Apply Defaults? If the Default space to use for System Restore is lower than the current size then Restore Points will be deleted.", 1 + 32)
+            Dim result As Object = MsgBox("Are you sure you want to Apply Defaults? If the Default space to use for System Restore is lower than the current size then Restore Points will be deleted.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question)
             If result = vbOK Then
                 txtday.Text = "1'"
                 txthour.Text = "00"
