@@ -34,10 +34,7 @@ Public Class main
     End Sub
     Public Sub ListResPnts()
         Try
-            Dim description As String
-            Dim space As Decimal = 0
             Dim objShadowStorage As Object
-            Dim objInstance As Object
             Dim restorepoint As Object
             objShadowStorage = GetObject("winmgmts:{impersonationLevel=impersonate}!root/default").InstancesOf("SystemRestore")
             For Each restorepoint In objShadowStorage
@@ -110,13 +107,11 @@ Public Class main
     End Sub
     Public Sub listdrives()
         Try
-            Dim MyArray As Array
             Dim strDrive As String
             For Each strDrive In System.Environment.GetLogicalDrives
                 cbodrives.Items.Add(strDrive)
             Next
             Dim winDir = System.Environment.GetEnvironmentVariable("windir")
-            MyArray = System.Text.RegularExpressions.Regex.Split(winDir, "Windows")
             ' The first character of windir is the system drive letter, so "C:\Windows" gives
             ' "C:\" here and "C" in txtmaindrive. GETCMD requires exactly that single letter.
             cbodrives.SelectedText = winDir(0) & ":\"
@@ -133,7 +128,7 @@ Public Class main
             percent = 5
             ' 5 percent of the drive size in GB. "237.4" becomes 237 through CInt, so 2.37 * 5 =
             ' 11.85. defaultsettings uses this as the default maximum.
-            Dim calculated = CDbl(totals / 100) * CDbl(percent)
+            Dim calculated = totals / 100 * percent
             txtpercent.Text = calculated
         Catch ex As Exception
         End Try
@@ -291,7 +286,6 @@ Public Class main
         Dim changed As Boolean = False
         Try
             Dim objProcess As New Process()
-            Dim objStreamReader As StreamReader
             Dim objProcessStartInfo As New ProcessStartInfo()
             Dim objStreamWriter As StreamWriter
             'Set the Process StartInfo Properties
@@ -303,7 +297,6 @@ Public Class main
             objProcessStartInfo.UseShellExecute = False
             objProcess.StartInfo = objProcessStartInfo
             objProcess.Start()
-            objStreamReader = objProcess.StandardOutput
             objStreamWriter = objProcess.StandardInput
             ' The drive must be exactly one letter and the size a plain number with an optional
             ' decimal part, so nothing else reaches the command line. Drive "C" and size "10" give
@@ -339,15 +332,14 @@ Public Class main
         ' The first column holds the sequence number. The designer sets that column's width to 0,
         ' so it is hidden.
         Dim liftim = CInt(listrespoints.SelectedItems(0).Text)
-        Dim result As Integer
-        result = SRRemoveRestorePoint(liftim)
+        SRRemoveRestorePoint(liftim)
         Dim instance As ManagementClass = New ManagementClass("\\.\root\default", "systemrestore", New ObjectGetOptions())
         listrespoints.Items.Clear()
         ListResPnts()
     End Sub
     Private Sub btnrespoints_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnrespoints.Click
         Dim ret As Object
-        Dim setoption As New Object()
+        Dim setoption As Object
         Try
             If MessageBox.Show("Are you sure you want to Restore your System to the selected time?", "Save", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 Dim i As Integer
@@ -419,8 +411,8 @@ Public Class main
     ''' Returns False, which lets the key through, only for digit key codes 48 to 57 and backspace
     ''' 8. Pasted text skips KeyPress, which is why the TextChanged handlers check ranges too.
     ''' </summary>
-    Private Function TrapKey(ByVal KCode As String) As Boolean
-        If (CDbl(KCode) >= 48 And CDbl(KCode) <= 57 Or CDbl(KCode) = 8) Then
+    Private Function TrapKey(ByVal KCode As Integer) As Boolean
+        If (KCode >= 48 And KCode <= 57 Or KCode = 8) Then
             TrapKey = False
         Else
             TrapKey = True
@@ -507,11 +499,9 @@ Public Class main
         ' one element, sigs(1) throws, and the Catch shows the message.
         Dim sigs() As String = Regex.Split(stringall, "Zugewiesener Schattenkopie-Speicherbereich: ")
         Try
-            Dim stringResult As String
-            stringResult = String.Empty
             ' number is never assigned and stays 0, so the first line after the label is used.
             ' That line's text before " GB " is kept, so "12.5 GB (5%)" gives "12.5".
-            stringResult = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
+            Dim stringResult As String = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
             Dim signatures() As String = stringResult.Split(vbLf)
             Dim number As Integer
             If signatures.Length() > 4 Then
@@ -532,9 +522,7 @@ Public Class main
         Dim stringall As String = txtinformation.Text
         Dim sigs() As String = Regex.Split(stringall, "Verwendeter Schattenkopie-Speicherbereich: ")
         Try
-            Dim stringResult As String
-            stringResult = String.Empty
-            stringResult = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
+            Dim stringResult As String = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
             Dim signatures() As String = stringResult.Split(vbLf)
             Dim number As Integer
             If signatures.Length() > 4 Then
@@ -555,9 +543,7 @@ Public Class main
         Dim stringall As String = txtinformation.Text
         Dim sigs() As String = Regex.Split(stringall, "Max. Schattenkopie-Speicherbereich: ")
         Try
-            Dim stringResult As String
-            stringResult = String.Empty
-            stringResult = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
+            Dim stringResult As String = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
             Dim signatures() As String = stringResult.Split(vbLf)
             Dim number As Integer
             If signatures.Length() > 3 Then
@@ -580,9 +566,7 @@ Public Class main
     ''' The selected sequence number goes into lblrespoints for the restore button.
     ''' </summary>
     Private Sub listrespoints_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listrespoints.SelectedIndexChanged
-        Dim space As Decimal = 0
         Dim objShadowStorage As Object
-        Dim objInstance As Object
         Dim restorepoint As Object
         objShadowStorage = GetObject("winmgmts:root/default").InstancesOf("SystemRestore")
         For Each restorepoint In objShadowStorage
