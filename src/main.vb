@@ -2,7 +2,6 @@ Imports Microsoft.Win32
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports System.Globalization
-Imports System.Management
 Public Class main
     Inherits System.Windows.Forms.Form
     Dim alldrives() As DriveInfo = DriveInfo.GetDrives()
@@ -333,7 +332,6 @@ Public Class main
         ' so it is hidden.
         Dim liftim = CInt(listrespoints.SelectedItems(0).Text)
         SRRemoveRestorePoint(liftim)
-        Dim instance As ManagementClass = New ManagementClass("\\.\root\default", "systemrestore", New ObjectGetOptions())
         listrespoints.Items.Clear()
         ListResPnts()
     End Sub

@@ -1,8 +1,7 @@
-' Stand-in for the Windows host's WMI (GetObject("winmgmts:...") and the SystemRestore class) and
-' for System.Management's ManagementClass, for builds that are not on Windows. Restore points are
-' kept as files in the folder $SRM_STATE/restorepoints, one file a point named by its sequence
-' number, holding its creation time, type and description on three lines; stubs/srclient.c
-' removes them from the same folder.
+' Stand-in for the Windows host's WMI (GetObject("winmgmts:...") and the SystemRestore class),
+' for builds that are not on Windows. Restore points are kept as files in the folder
+' $SRM_STATE/restorepoints, one file a point named by its sequence number, holding its creation
+' time, type and description on three lines; stubs/srclient.c removes them from the same folder.
 Imports System.Globalization
 Imports System.IO
 Imports System.Runtime.InteropServices
@@ -89,14 +88,4 @@ Public Class SystemRestore
         File.WriteAllText(Path.Combine(State, "restore"), sequenceNumber.ToString())
         Return 0
     End Function
-End Class
-
-''' <summary>Stand-in for System.Management's ObjectGetOptions.</summary>
-Public Class ObjectGetOptions
-End Class
-
-''' <summary>Stand-in for System.Management's ManagementClass: only the constructor main calls.</summary>
-Public Class ManagementClass
-    Public Sub New(ByVal scope As String, ByVal path As String, ByVal options As ObjectGetOptions)
-    End Sub
 End Class
