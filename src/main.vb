@@ -33,10 +33,10 @@ Public Class main
     End Sub
     Public Sub ListResPnts()
         Try
-            Dim objShadowStorage As Object
+            Dim objRestorePoints As Object
             Dim restorepoint As Object
-            objShadowStorage = GetObject("winmgmts:{impersonationLevel=impersonate}!root/default").InstancesOf("SystemRestore")
-            For Each restorepoint In objShadowStorage
+            objRestorePoints = GetObject("winmgmts:{impersonationLevel=impersonate}!root/default").InstancesOf("SystemRestore")
+            For Each restorepoint In objRestorePoints
                 listrespoints.Items.Add(restorepoint.sequencenumber)
                 Dim ctime As String = restorepoint.creationtime
                 ' creationtime is a WMI datetime string: 14 date digits, a dot, six fraction
@@ -44,10 +44,10 @@ Public Class main
                 ' three digits start, so the sign stays in the first 22 characters and only the
                 ' digits are parsed here.
                 Dim utc_Offset_Minutes As Integer = Math.Abs(Integer.Parse(ctime.Substring(22, 3)))
-                Dim strUTCOffsetMinutes = TimeSpan.FromMinutes(utc_Offset_Minutes).ToString("hh\:mm")
+                Dim strUTCOffset = TimeSpan.FromMinutes(utc_Offset_Minutes).ToString("hh\:mm")
                 ' For an offset of "+060", the kept part ends in "+" and the digits give 60
                 ' minutes, formatted as "01:00", so the parsed string ends in "+01:00".
-                Dim formattedCreationTime = ctime.Substring(0, 22) & strUTCOffsetMinutes
+                Dim formattedCreationTime = ctime.Substring(0, 22) & strUTCOffset
                 Dim createdDate As DateTime = _
                     DateTime.ParseExact(formattedCreationTime, "yyyyMMddHHmmss.ffffffzzz", CultureInfo.InvariantCulture)
                 listrespoints.Items(listrespoints.Items.Count() - 1).SubItems.Add(createdDate)
@@ -112,7 +112,8 @@ Public Class main
             Next
             Dim winDir = System.Environment.GetEnvironmentVariable("windir")
             ' The first character of windir is the system drive letter, so "C:\Windows" gives
-            ' "C:\" here and "C" in txtmaindrive. GETCMD requires exactly that single letter.
+            ' "C:\" here and "C" in txtmaindrive. ResizeShadowStorage requires exactly that single
+            ' letter.
             cbodrives.SelectedText = winDir(0) & ":\"
             txtmaindrive.Text = winDir(0)
         Catch ex As Exception
@@ -260,7 +261,7 @@ Public Class main
                 If result = vbOK Then
                     ' When lowering, vssadmin runs on a separate thread, so the registry writes
                     ' below do not wait for it.
-                    Dim MychildThread As New System.Threading.Thread(AddressOf GETCMD)
+                    Dim MychildThread As New System.Threading.Thread(AddressOf ResizeShadowStorage)
                     MychildThread.Start()
                     changeintervals()
                     changetimetolive()
@@ -270,7 +271,7 @@ Public Class main
             ElseIf newnum > oldnum Then
                 Dim result As Object = MsgBox("Are you sure you want to Increase the Size for System restore Points?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question)
                 If result = vbOK Then
-                    GETCMD()
+                    ResizeShadowStorage()
                     changeintervals()
                     changetimetolive()
                 ElseIf result = vbCancel Then
@@ -281,7 +282,7 @@ Public Class main
             MsgBox("Error determining disk space for System Restore to set.")
         End Try
     End Sub
-    Private Sub GETCMD()
+    Private Sub ResizeShadowStorage()
         Dim changed As Boolean = False
         Try
             Dim objProcess As New Process()
@@ -330,14 +331,14 @@ Public Class main
         End If
         ' The first column holds the sequence number. The designer sets that column's width to 0,
         ' so it is hidden.
-        Dim liftim = CInt(listrespoints.SelectedItems(0).Text)
-        SRRemoveRestorePoint(liftim)
+        Dim sequenceNumber = CInt(listrespoints.SelectedItems(0).Text)
+        SRRemoveRestorePoint(sequenceNumber)
         listrespoints.Items.Clear()
         ListResPnts()
     End Sub
     Private Sub btnrespoints_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnrespoints.Click
         Dim ret As Object
-        Dim setoption As Object
+        Dim objSRClass As Object
         Try
             If MessageBox.Show("Are you sure you want to Restore your System to the selected time?", "Save", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 Dim i As Integer
@@ -345,8 +346,8 @@ Public Class main
                 ' it keeps its designer text, CInt fails, and the Catch ends the handler
                 ' without restoring.
                 i = CInt(lblrespoints.Text)
-                setoption = GetObject("winmgmts:\\.\root\Default:SystemRestore")
-                ret = setoption.Restore(i)
+                objSRClass = GetObject("winmgmts:\\.\root\Default:SystemRestore")
+                ret = objSRClass.Restore(i)
                 ' Restore only schedules the rollback; it takes effect on the restart, which
                 ' starts with zero delay. Any result but 0 means nothing was scheduled.
                 If ret = 0 Then
@@ -458,7 +459,7 @@ Public Class main
                 txtmax.Text = txtpercent.Text
                 txthiddenspace.Text = txtpercent.Text
                 Threading.Thread.Sleep(1000)
-                GETCMD()
+                ResizeShadowStorage()
                 changeintervals()
                 changetimetolive()
             ElseIf result = vbCancel Then
@@ -493,20 +494,20 @@ Public Class main
     End Sub
     Sub initialsizers()
         Dim stringall As String = txtinformation.Text
-        ' The split key is the German vssadmin label. With output in any other language sigs has
-        ' one element, sigs(1) throws, and the Catch shows the message.
-        Dim sigs() As String = Regex.Split(stringall, "Zugewiesener Schattenkopie-Speicherbereich: ")
+        ' The split key is the German vssadmin label. With output in any other language sections
+        ' has one element, sections(1) throws, and the Catch shows the message.
+        Dim sections() As String = Regex.Split(stringall, "Zugewiesener Schattenkopie-Speicherbereich: ")
         Try
             ' number is never assigned and stays 0, so the first line after the label is used.
             ' That line's text before " GB " is kept, so "12.5 GB (5%)" gives "12.5".
-            Dim stringResult As String = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
-            Dim signatures() As String = stringResult.Split(vbLf)
+            Dim stringResult As String = sections(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
+            Dim lines() As String = stringResult.Split(vbLf)
             Dim number As Integer
-            If signatures.Length() > 4 Then
-                If number <= signatures.Length AndAlso number >= 0 Then
-                    Dim getinformers2 As String = signatures(number)
-                    Dim getinformers3() As String = Regex.Split(getinformers2, " GB ")
-                    txtallocated.Text = getinformers3(0)
+            If lines.Length() > 4 Then
+                If number <= lines.Length AndAlso number >= 0 Then
+                    Dim sizeLine As String = lines(number)
+                    Dim sizeParts() As String = Regex.Split(sizeLine, " GB ")
+                    txtallocated.Text = sizeParts(0)
                 Else
                     MsgBox("Error getting information for System Restore Allocated Space")
                 End If
@@ -518,16 +519,16 @@ Public Class main
     End Sub
     Sub spaceusedrs()
         Dim stringall As String = txtinformation.Text
-        Dim sigs() As String = Regex.Split(stringall, "Verwendeter Schattenkopie-Speicherbereich: ")
+        Dim sections() As String = Regex.Split(stringall, "Verwendeter Schattenkopie-Speicherbereich: ")
         Try
-            Dim stringResult As String = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
-            Dim signatures() As String = stringResult.Split(vbLf)
+            Dim stringResult As String = sections(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
+            Dim lines() As String = stringResult.Split(vbLf)
             Dim number As Integer
-            If signatures.Length() > 4 Then
-                If number <= signatures.Length AndAlso number >= 0 Then
-                    Dim getinformers2 As String = signatures(number)
-                    Dim getinformers3() As String = Regex.Split(getinformers2, " GB ")
-                    txtused.Text = getinformers3(0)
+            If lines.Length() > 4 Then
+                If number <= lines.Length AndAlso number >= 0 Then
+                    Dim sizeLine As String = lines(number)
+                    Dim sizeParts() As String = Regex.Split(sizeLine, " GB ")
+                    txtused.Text = sizeParts(0)
                 Else
                     MsgBox("Error getting information for System Restore Used Space")
                 End If
@@ -539,19 +540,19 @@ Public Class main
     End Sub
     Sub maxsizers()
         Dim stringall As String = txtinformation.Text
-        Dim sigs() As String = Regex.Split(stringall, "Max. Schattenkopie-Speicherbereich: ")
+        Dim sections() As String = Regex.Split(stringall, "Max. Schattenkopie-Speicherbereich: ")
         Try
-            Dim stringResult As String = sigs(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
-            Dim signatures() As String = stringResult.Split(vbLf)
+            Dim stringResult As String = sections(1).Replace(vbCrLf, vbLf).Replace(vbLf & vbCr, vbLf)
+            Dim lines() As String = stringResult.Split(vbLf)
             Dim number As Integer
-            If signatures.Length() > 3 Then
-                If number <= signatures.Length AndAlso number >= 0 Then
-                    Dim getinformers2 As String = signatures(number)
-                    Dim getinformers3() As String = Regex.Split(getinformers2, " GB ")
+            If lines.Length() > 3 Then
+                If number <= lines.Length AndAlso number >= 0 Then
+                    Dim sizeLine As String = lines(number)
+                    Dim sizeParts() As String = Regex.Split(sizeLine, " GB ")
                     ' The maximum also becomes the baseline in txthiddenspace, which checkfirst
                     ' compares against.
-                    txtmax.Text = getinformers3(0)
-                    txthiddenspace.Text = getinformers3(0)
+                    txtmax.Text = sizeParts(0)
+                    txthiddenspace.Text = sizeParts(0)
                 Else
                     MsgBox("Error getting information for System Restore Maximum Space")
                 End If
@@ -564,10 +565,10 @@ Public Class main
     ''' The selected sequence number goes into lblrespoints for the restore button.
     ''' </summary>
     Private Sub listrespoints_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listrespoints.SelectedIndexChanged
-        Dim objShadowStorage As Object
+        Dim objRestorePoints As Object
         Dim restorepoint As Object
-        objShadowStorage = GetObject("winmgmts:root/default").InstancesOf("SystemRestore")
-        For Each restorepoint In objShadowStorage
+        objRestorePoints = GetObject("winmgmts:root/default").InstancesOf("SystemRestore")
+        For Each restorepoint In objRestorePoints
             If listrespoints.SelectedItems.Count > 0 Then
                 lblrespoints.Text = listrespoints.SelectedItems(0).Text
             End If
