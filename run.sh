@@ -6,7 +6,10 @@
 set -e
 root=$(cd "$(dirname "$0")" && pwd)
 cd "$root"
-dotnet build tests/Tests.vbproj -nologo -v q
+# The tests' project builds the program too; the start needs the program alone.
+project=tests/Tests.vbproj
+[ "$1" = start ] && project=src/SystemRestoreManager.vbproj
+dotnet build $project -nologo -v q
 gcc -shared -fPIC -o stubs/bin/libSrclient.so stubs/srclient.c
 
 # The Windows host's environment, shared by the start and the tests.
